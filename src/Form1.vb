@@ -136,6 +136,10 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' A click on a hosted control does not reach its toolstrip item under Mono, so join it here.
+        AddHandler ToolStripTextBox1.TextBox.Click, AddressOf ToolStripTextBox1_Click
+        AddHandler ToolStripProgressBar1.ProgressBar.Click, AddressOf ToolStripProgressBar1_Click
+        AddHandler ToolStripComboBox1.ComboBox.Click, AddressOf ToolStripComboBox1_Click
         ' GetSetting returns an empty string for a missing key, so a control is restored only when
         ' both its X and Y were saved. The stored strings are converted to Integer for the Point.
         If GetSetting("Harkat", "Setting", "Location") <> "" And GetSetting("Harkat", "Setting2", "Location") <> "" Then
