@@ -193,23 +193,30 @@ Public Class Form1
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' Key pairs are Setting/Setting2 for Button1, 3/4 for the label, 5/6 for the text box, 7/8
-        ' for the progress bar and 9/10 for the combo box. Form1_Load reads the same pairs. All
-        ' five are written even for controls never added; those store 0,0, which is not empty, so
-        ' they appear at the preview tab's top-left on the next load.
+        ' for the progress bar and 9/10 for the combo box. Form1_Load reads the same pairs. A
+        ' control never added has no parent and is not written, so nothing restores it.
         SaveSetting("Harkat", "Setting", "Location", Button1.Location.X)
         SaveSetting("Harkat", "Setting2", "Location", Button1.Location.Y)
 
-        SaveSetting("Harkat", "Setting3", "Location", lbl1.Location.X)
-        SaveSetting("Harkat", "Setting4", "Location", lbl1.Location.Y)
+        If lbl1.Parent IsNot Nothing Then
+            SaveSetting("Harkat", "Setting3", "Location", lbl1.Location.X)
+            SaveSetting("Harkat", "Setting4", "Location", lbl1.Location.Y)
+        End If
 
-        SaveSetting("Harkat", "Setting5", "Location", txt1.Location.X)
-        SaveSetting("Harkat", "Setting6", "Location", txt1.Location.Y)
+        If txt1.Parent IsNot Nothing Then
+            SaveSetting("Harkat", "Setting5", "Location", txt1.Location.X)
+            SaveSetting("Harkat", "Setting6", "Location", txt1.Location.Y)
+        End If
 
-        SaveSetting("Harkat", "Setting7", "Location", prg1.Location.X)
-        SaveSetting("Harkat", "Setting8", "Location", prg1.Location.Y)
+        If prg1.Parent IsNot Nothing Then
+            SaveSetting("Harkat", "Setting7", "Location", prg1.Location.X)
+            SaveSetting("Harkat", "Setting8", "Location", prg1.Location.Y)
+        End If
 
-        SaveSetting("Harkat", "Setting9", "Location", cob1.Location.X)
-        SaveSetting("Harkat", "Setting10", "Location", cob1.Location.Y)
+        If cob1.Parent IsNot Nothing Then
+            SaveSetting("Harkat", "Setting9", "Location", cob1.Location.X)
+            SaveSetting("Harkat", "Setting10", "Location", cob1.Location.Y)
+        End If
 
     End Sub
 

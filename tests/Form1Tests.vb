@@ -113,9 +113,7 @@ Public Class Form1Tests
             Dim label = Added(Of Label)(form, 1)
             Assert.Equal(New Point(60, 70), label.Location)
             Assert.Equal(Color.Red, label.ForeColor)
-            Assert.Equal(Point.Empty, Added(Of TextBox)(form, 1).Location)
-            Assert.Equal(Point.Empty, Added(Of ProgressBar)(form, 1).Location)
-            Assert.Equal(Point.Empty, Added(Of ComboBox)(form, 1).Location)
+            Assert.Single(form.TabControl1.TabPages(1).Controls)
         End Using
     End Sub
 End Class
