@@ -1,10 +1,10 @@
 Public Class Form1
     ''' <summary>
-    ''' Drag state is shared by every movable control. xy marks a pressed button, and x1,y1 hold the
-    ''' grab point in the control's own coordinates. Only one drag can run at a time.
+    ''' Drag state is shared by every movable control. dragging marks a pressed button, and x1,y1
+    ''' hold the grab point in the control's own coordinates. Only one drag can run at a time.
     ''' </summary>
     Dim x1 As Integer
-    Dim xy As Boolean
+    Dim dragging As Boolean
     Dim y1 As Integer
     Private WithEvents txt1 As New TextBox
     Private WithEvents lbl1 As New Label
@@ -27,7 +27,7 @@ Public Class Form1
         Me.PropertyGrid1.SelectedObject = cob1
     End Sub
     Private Sub Button1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button1.MouseDown
-        xy = True
+        dragging = True
         x1 = e.X
         y1 = e.Y
     End Sub
@@ -36,34 +36,34 @@ Public Class Form1
     ''' these values.
     ''' </summary>
     Private Sub txt1_mousedown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txt1.MouseDown
-        xy = True
+        dragging = True
         x1 = e.X
         y1 = e.Y
     End Sub
     Private Sub lbl1_mousedown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl1.MouseDown
-        xy = True
+        dragging = True
         x1 = e.X
         y1 = e.Y
     End Sub
     Private Sub prg1_mousedown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles prg1.MouseDown
-        xy = True
+        dragging = True
         x1 = e.X
         y1 = e.Y
     End Sub
     Private Sub cob1_mousedown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cob1.MouseDown
-        xy = True
+        dragging = True
         x1 = e.X
         y1 = e.Y
     End Sub
     Private Sub Button1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button1.MouseMove
-        If xy = True Then
+        If dragging = True Then
 
             Me.Button1.Left = Me.Button1.Left + e.X - x1
             Me.Button1.Top = Me.Button1.Top + e.Y - y1
         End If
     End Sub
     Private Sub Button1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button1.MouseUp
-        xy = False
+        dragging = False
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -80,7 +80,7 @@ Public Class Form1
     End Sub
 
     Private Sub prg1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles prg1.MouseMove
-        If xy = True Then
+        If dragging = True Then
 
             Me.prg1.Left = Me.prg1.Left + e.X - x1
             Me.prg1.Top = Me.prg1.Top + e.Y - y1
@@ -88,11 +88,11 @@ Public Class Form1
     End Sub
 
     Private Sub prg1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles prg1.MouseUp
-        xy = False
+        dragging = False
     End Sub
 
     Private Sub cob1_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cob1.MouseMove
-        If xy = True Then
+        If dragging = True Then
 
             Me.cob1.Left = Me.cob1.Left + e.X - x1
             Me.cob1.Top = Me.cob1.Top + e.Y - y1
@@ -100,12 +100,12 @@ Public Class Form1
     End Sub
 
     Private Sub cob1_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cob1.MouseUp
-        xy = False
+        dragging = False
     End Sub
 
    
     Private Sub lbl1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl1.MouseMove
-        If xy = True Then
+        If dragging = True Then
 
             Me.lbl1.Left = Me.lbl1.Left + e.X - x1
             Me.lbl1.Top = Me.lbl1.Top + e.Y - y1
@@ -113,11 +113,11 @@ Public Class Form1
     End Sub
 
     Private Sub lbl1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl1.MouseUp
-        xy = False
+        dragging = False
     End Sub
 
     Private Sub txt1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txt1.MouseMove
-        If xy = True Then
+        If dragging = True Then
 
             ' e.X is relative to the control, so moving by e.X - x1 keeps the grab point under the
             ' cursor. Grabbed at x1 = 10, a move reported at e.X = 14 shifts Left by 4, and the
@@ -132,7 +132,7 @@ Public Class Form1
     ''' it is.
     ''' </summary>
     Private Sub txt1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txt1.MouseUp
-        xy = False
+        dragging = False
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
